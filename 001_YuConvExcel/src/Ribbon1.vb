@@ -24,6 +24,12 @@ Public Class Ribbon1
 
     End Sub
 
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button3.Click
+
+        MessageBox.Show("YuConvNet" & vbCrLf & "Konvertuje tekstualna polja selektovanog opsega između latinice i ćirilice." & vbCrLf & "Verzija: " & Reflection.Assembly.GetExecutingAssembly().GetName().Version.ToString, "O programu")
+
+    End Sub
+
     Private Sub konvert(ByVal b As Boolean)
 
         ' When the selection is not a cell range, TryCast gives Nothing and nothing is converted.

@@ -1,0 +1,13 @@
+Public Class SrConvNetTests
+
+    <Fact>
+    Public Sub LatinToCyrillicMakesOneLetterOfEachDigraphAndKeepsCase()
+        Assert.Equal("Љубав, њега и Џак", SrConvNet.SrConvNet.cir2lat("Ljubav, njega i Džak", True))
+    End Sub
+
+    <Fact>
+    Public Sub CyrillicToLatinKeepsCase()
+        Assert.Equal("Ljubav, njega i Džak", SrConvNet.SrConvNet.cir2lat("Љубав, њега и Џак", False))
+    End Sub
+
+End Class
