@@ -48,7 +48,7 @@ Public Class Host
             Dim groups As New FlowLayoutPanel With {.Dock = DockStyle.Fill}
             For Each group As RibbonGroup In tab.Groups
                 Dim box As New GroupBox With {.Text = group.Label, .Name = group.Name, .AutoSize = True}
-                Dim items As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoSize = True}
+                Dim items As New FlowLayoutPanel With {.Location = New Point(6, 18), .AutoSize = True, .WrapContents = False}
                 For Each item As RibbonButton In group.Items
                     Dim b As New Button With {.Text = item.Label, .Name = item.Name, .AutoSize = True}
                     If item.ShowImage Then b.Image = item.Image
