@@ -61,10 +61,10 @@ Public Class AddInTests
     End Sub
 
     <Fact>
-    Public Sub CirilicaConvertsTextCellsAndSkipsNumbersDatesAndEmptyCells()
-        Fill("Ljubav", "Njegoš Džak", "42", "2020-05-01", Nothing)
+    Public Sub CirilicaConvertsTextCellsAndSkipsNumbersDatesEmptyCellsAndFormulas()
+        Fill("Ljubav", "Njegoš Džak", "42", "2020-05-01", Nothing, "=A1")
         Assert.Null(Press("Ћирилица", DialogResult.None))
-        Assert.Equal({"Љубав", "Његош Џак", "42", "2020-05-01", Nothing}, Enumerable.Range(0, 5).Select(AddressOf Cell))
+        Assert.Equal({"Љубав", "Његош Џак", "42", "2020-05-01", Nothing, "=A1"}, Enumerable.Range(0, 6).Select(AddressOf Cell))
         Assert.False(Sos().Visible)
         Assert.True(host.Application.EnableEvents)
     End Sub

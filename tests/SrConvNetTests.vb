@@ -3,6 +3,7 @@ Public Class SrConvNetTests
     <Fact>
     Public Sub LatinToCyrillicMakesOneLetterOfEachDigraphAndKeepsCase()
         Assert.Equal("Љубав, њега и Џак", SrConvNet.SrConvNet.cir2lat("Ljubav, njega i Džak", True))
+        Assert.Equal("ЉУБАВ, ЊЕГА И ЏАК", SrConvNet.SrConvNet.cir2lat("LJUBAV, NJEGA I DŽAK", True))
     End Sub
 
     <Fact>

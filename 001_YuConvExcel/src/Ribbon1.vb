@@ -10,7 +10,7 @@ Public Class Ribbon1
     Dim brojac, minuta, sekundi As Integer
     Dim sbrojac, sminuta, ssekundi As String
     Private WithEvents t As New Timers.Timer(1000)
-    Dim celc As Integer = 0
+    Dim celc As Long = 0
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button1.Click
 
@@ -35,8 +35,8 @@ Public Class Ribbon1
         ' When the selection is not a cell range, TryCast gives Nothing and nothing is converted.
         Rang = TryCast(Globals.ThisAddIn.Application.Selection, Microsoft.Office.Interop.Excel.Range)
         If Rang Is Nothing Then Exit Sub
-        celc = Rang.Cells.Count
-        If Rang.Cells.Count > 1000 Then 'pitati
+        celc = Rang.Cells.CountLarge
+        If Rang.Cells.CountLarge > 1000 Then 'pitati
             If MessageBox.Show("Odabrali ste " & celc & " ćelija." & " Konverzija će dugo trajati." & " Da li želite da nastavite?", "Pitanje", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                 konvertor(b)
             End If
@@ -54,7 +54,7 @@ Public Class Ribbon1
     Private Sub konvertor(ByVal b As Boolean)
 
         Dim proba As Double = 55.2
-        Dim runovi As Integer = 0
+        Dim runovi As Long = 0
         brojac = 0
 
         t.Start() 'pokreće merenje vremena
@@ -77,9 +77,9 @@ Public Class Ribbon1
                 ' becomes 38.
                 Globals.ThisAddIn.sos.ShowStatus("obrađujem ćeliju: " & runovi, sbrojac, CInt(runovi / celc * 100))
 
-                ' Skips empty cells and values that parse as dates or numbers; proba only receives
-                ' the parse result.
-                If cella.Value2 IsNot Nothing AndAlso Not DateTime.TryParse(cella.Value2, New DateTime) AndAlso Not Double.TryParse(cella.Value2, proba) Then
+                ' Skips empty cells, formulas and values that parse as dates or numbers; proba only
+                ' receives the parse result.
+                If cella.Value2 IsNot Nothing AndAlso Not cella.HasFormula AndAlso Not DateTime.TryParse(cella.Value2, New DateTime) AndAlso Not Double.TryParse(cella.Value2, proba) Then
                     Try
                         cella.Value2 = cir2lat(cella.Value2, b)
                     Catch ex As Exception

@@ -139,6 +139,8 @@ Public Class SrConvNet
         ' Replaced text is always in the other script, so a later pass never re-matches it.
         For i As Integer = 0 To 59
             If b = True Then
+                ' The first three also in all capitals: "LJ" is "Љ" as well.
+                If i < 3 Then tekst = Replace(tekst, UCase(lat(i)), cir(i))
                 tekst = Replace(tekst, lat(i), cir(i))
             Else
                 tekst = Replace(tekst, cir(i), lat(i))

@@ -37,9 +37,16 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property Count As Integer
+        Public ReadOnly Property CountLarge As Long
             Get
                 Return list.Count
+            End Get
+        End Property
+
+        ''' <summary>True when every cell holds a formula: text typed with a leading "=", kept as typed, not worked out.</summary>
+        Public ReadOnly Property HasFormula As Boolean
+            Get
+                Return list.All(Function(c) TypeOf c.Value Is String AndAlso CStr(c.Value).StartsWith("="))
             End Get
         End Property
 
