@@ -94,7 +94,7 @@ Public Class Ribbon1
     ''' Formats seconds as mm:ss within the hour; for example, 3725 gives 62-60=2 minutes and
     ''' 3725-3600-120=5 seconds, so "02:05".
     ''' </summary>
-    Private Function nicv(ByVal ta As Integer) As String
+    Private Function formatirajVreme(ByVal ta As Integer) As String
 
         minuta = CInt(Math.Floor(ta / 60) - Math.Floor(ta / 3600) * 60)
         sekundi = CInt(ta - Math.Floor(ta / 3600) * 3600 - minuta * 60)
@@ -117,7 +117,7 @@ Public Class Ribbon1
     Private Sub t_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles t.Elapsed
 
         brojac += 1
-        sbrojac = nicv(brojac)
+        sbrojac = formatirajVreme(brojac)
 
     End Sub
 

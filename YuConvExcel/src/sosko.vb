@@ -20,12 +20,12 @@ Public Class sosko
     ''' Records where the drag began, relative to the control pressed; Label2 and Label3 are left
     ''' out so that their clicks still hide or minimize the window.
     ''' </summary>
-    Private Sub fping_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown, Label1.MouseDown, Label4.MouseDown, ProgressBar1.MouseDown
+    Private Sub sosko_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown, Label1.MouseDown, Label4.MouseDown, ProgressBar1.MouseDown
         md.X = e.X
         md.Y = e.Y
     End Sub
 
-    Private Sub fping_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar1.MouseMove, MyBase.MouseMove, Label1.MouseMove, Label4.MouseMove
+    Private Sub sosko_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ProgressBar1.MouseMove, MyBase.MouseMove, Label1.MouseMove, Label4.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             mm.X = e.X
             mm.Y = e.Y
